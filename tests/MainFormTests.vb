@@ -1,5 +1,7 @@
 Imports System.IO
+Imports System.Net
 Imports System.Reflection
+Imports System.Threading
 Imports Newtonsoft.Json.Linq
 
 ''' <summary>
@@ -39,6 +41,7 @@ high_17=hh17
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Form.Dispose()
+        WebRequest.DefaultWebProxy = Nothing
         Directory.Delete(Folder, True)
     End Sub
 
@@ -88,7 +91,7 @@ high_17=hh17
         Form.ManufacturerTextBox.Text = "Acme"
         Click(Form.SupportedModelsAddButton, "A1")
         Form.PrecisionComboBox.SelectedIndex = 1
-        Return Click(Form.GenerateJSONButton, "OK", Path.Combine(Folder, "1000.json"), share)
+        Return Click(Form.GenerateJSONButton, "OK", Path.Combine(Folder, "1000.json"), share, "OK")
     End Function
 
     <Fact>
@@ -158,4 +161,36 @@ high_17=hh17
         Assert.Equal({"Supported models field cannot be empty"}, Click(Form.GenerateJSONButton, "OK"))
         Assert.Equal({Path.Combine(Folder, "device.ini")}, Directory.GetFiles(Folder))
     End Sub
+
+    <Fact>
+    Public Sub ShareUploadsTheSavedFile()
+        Dim port = FreePort()
+        Dim received = Directory.CreateDirectory(Path.Combine(Folder, "received")).FullName
+        Dim server = New Thread(Sub() UploadServer.UploadServer.Main({port.ToString(), received})) With {.IsBackground = True}
+        server.Start()
+        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", port)
+        Thread.Sleep(1000)
+
+        Dim shown = Generate("Yes")
+
+        Assert.Equal("The file has been successfully submitted. Thank you!", shown.Last())
+        Assert.Equal(File.ReadAllBytes(Path.Combine(Folder, "1000.json")), File.ReadAllBytes(Path.Combine(received, "1000.json")))
+    End Sub
+
+    <Fact>
+    Public Sub AFailedShareOnlyWarns()
+        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", FreePort())
+
+        Dim shown = Generate("Yes")
+
+        Assert.Equal("There was an error submitting the file. However, has been successfully converted.", shown.Last())
+        Assert.True(File.Exists(Path.Combine(Folder, "1000.json")))
+    End Sub
+
+    Private Shared Function FreePort() As Integer
+        Dim probe = New Sockets.TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        FreePort = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+    End Function
 End Class
