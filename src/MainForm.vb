@@ -29,7 +29,7 @@ Public Class MainForm
             Dim parser = New FileIniDataParser()
 
             Try
-                Dim data = parser.ReadFile(INIFileTextBox.Text)
+                Dim data = New IniDataCaseInsensitive(parser.ReadFile(INIFileTextBox.Text))
 
                 'Clear include controls
                 ManufacturerTextBox.Text = Nothing
@@ -194,7 +194,7 @@ Public Class MainForm
             Dim newObject As JObject = JObject.Parse(jsonFile)
 
             'Get INI data again
-            Dim data = New FileIniDataParser().ReadFile(INIFileTextBox.Text)
+            Dim data = New IniDataCaseInsensitive(New FileIniDataParser().ReadFile(INIFileTextBox.Text))
 
             'Add the TURN OFF for ALL commands
             'This needs to be done first
@@ -221,12 +221,12 @@ Public Class MainForm
             'Save JSON to file
             Dim jsonSave = New SaveFileDialog With {.Filter = "JSON|*.json", .Title = "Save JSON File"}
             jsonSave.ShowDialog()
-            ' When the dialog is cancelled, FileName is empty and nothing is written.
+            ' When the dialog is cancelled, FileName is empty and nothing is written or shared.
             If Not String.IsNullOrWhiteSpace(jsonSave.FileName) Then
                 System.IO.File.WriteAllText(jsonSave.FileName, jsonFile)
             End If
 
-            If MessageBox.Show("Would you like to share your file? By pressing YES your file will be submitted automatically for review.", Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+            If Not String.IsNullOrWhiteSpace(jsonSave.FileName) AndAlso MessageBox.Show("Would you like to share your file? By pressing YES your file will be submitted automatically for review.", Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 SubmitFile(jsonSave.FileName)
             End If
         Catch ex As Exception

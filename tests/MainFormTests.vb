@@ -85,9 +85,9 @@ high_17=hh17
         Return Click(Form.INIFileButton, ini)
     End Function
 
-    ''' <summary>Opens the device INI, fills in what a user must, and generates with precision 0.5.</summary>
-    Private Function Generate(share As String) As List(Of String)
-        OpenIni(Device)
+    ''' <summary>Opens the INI, the device's by default, fills in what a user must, and generates with precision 0.5.</summary>
+    Private Function Generate(share As String, Optional ini As String = Device) As List(Of String)
+        OpenIni(ini)
         Form.ManufacturerTextBox.Text = "Acme"
         Click(Form.SupportedModelsAddButton, "A1")
         Form.PrecisionComboBox.SelectedIndex = 1
@@ -149,6 +149,12 @@ high_17=hh17
             cool: {low: {'16': 'cl16', '16.5': 'cl16.5', '17': 'cl17'}, high: {'16': 'ch16', '16.5': 'ch16.5', '17': 'ch17'}},
             heat: {low: {'16': 'hl16', '16.5': 'hl16.5', '17': 'hl17'}, high: {'16': 'hh16', '16.5': 'hh16.5', '17': 'hh17'}}}}")
         Dim written = JObject.Parse(File.ReadAllText(Path.Combine(Folder, "1000.json")))
+        Assert.True(JToken.DeepEquals(expected, written), written.ToString())
+
+        ' Section names are matched whatever their case; the modes are written in lower case.
+        File.Delete(Path.Combine(Folder, "1000.json"))
+        Generate("No", Device.Replace("[off]", "[OFF]").Replace("[cool]", "[Cool]"))
+        written = JObject.Parse(File.ReadAllText(Path.Combine(Folder, "1000.json")))
         Assert.True(JToken.DeepEquals(expected, written), written.ToString())
     End Sub
 
