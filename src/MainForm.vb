@@ -224,10 +224,10 @@ Public Class MainForm
             ' When the dialog is cancelled, FileName is empty and nothing is written or shared.
             If Not String.IsNullOrWhiteSpace(jsonSave.FileName) Then
                 System.IO.File.WriteAllText(jsonSave.FileName, jsonFile)
-            End If
 
-            If Not String.IsNullOrWhiteSpace(jsonSave.FileName) AndAlso MessageBox.Show("Would you like to share your file? By pressing YES your file will be submitted automatically for review.", Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                SubmitFile(jsonSave.FileName)
+                If MessageBox.Show("Would you like to share your file? By pressing YES your file will be submitted automatically for review.", Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                    SubmitFile(jsonSave.FileName)
+                End If
             End If
         Catch ex As Exception
             MsgBox("Error creating JSON file", MsgBoxStyle.Critical)
