@@ -26,10 +26,8 @@ Public Class MainForm
         If ofd.ShowDialog() = DialogResult.OK Then
             INIFileTextBox.Text = ofd.FileName
 
-            Dim parser = New FileIniDataParser()
-
             Try
-                Dim data = New IniDataCaseInsensitive(parser.ReadFile(INIFileTextBox.Text))
+                Dim data = New IniDataCaseInsensitive(New FileIniDataParser().ReadFile(INIFileTextBox.Text))
 
                 'Clear include controls
                 ManufacturerTextBox.Text = Nothing
@@ -65,7 +63,7 @@ Public Class MainForm
                         fanModeKeys.Add(key.KeyName.Split("_"c)(0))
                     Next
 
-                    For Each fanMode In fanModeKeys.Distinct.ToList
+                    For Each fanMode In fanModeKeys.Distinct
                         FanModesListBox.Items.Add(fanMode)
                     Next
 
